@@ -18,7 +18,7 @@ Public Class btnLoadPagesSynchronous
             Async Sub(sender As Object, e As EventArgs)
                 wb2.DocumentText = ""
                 Dim response As HttpResponseMessage = Await (New HttpClient).GetAsync(New Uri(bingURL))
-                Dim content As String = response.Content.ReadAsString()
+                Dim content As String = Await response.Content.ReadAsStringAsync()
                 wb2.Document.Write(content)
             End Sub
     End Sub
@@ -57,8 +57,8 @@ Public Class btnLoadPagesSynchronous
             Dim content As String
             ' This call blocks the UI thread until the response arrives, so the window does not
             ' repaint or respond meanwhile.
-            Dim response As HttpResponseMessage = (New HttpClient).Get(New Uri(webPageURL))
-            content = response.Content.ReadAsString
+            Dim response As HttpResponseMessage = (New HttpClient).GetAsync(New Uri(webPageURL)).Result
+            content = response.Content.ReadAsStringAsync().Result
             wc.Document.Write(content)
         Catch ex As Exception
             Dim msg As String = "Exception: {0}" & vbCrLf & vbCrLf & "{1}"
@@ -112,7 +112,7 @@ Public Class btnLoadPagesSynchronous
             wc.DocumentText = ""
             ' After the Await, the method resumes on the UI thread, so wc can be used directly.
             Dim response As HttpResponseMessage = Await (New HttpClient).GetAsync(New Uri(webPageURL))
-            Dim content As String = response.Content.ReadAsString
+            Dim content As String = Await response.Content.ReadAsStringAsync()
             wc.Document.Write(content)
         Catch ex As Exception
             Dim msg As String = "Exception: {0}" & vbCrLf & vbCrLf & "{1}"
@@ -128,7 +128,7 @@ Public Class btnLoadPagesSynchronous
         Dim content As String = String.Empty
         Try
             Dim response As HttpResponseMessage = Await (New HttpClient).GetAsync(New Uri(webPageURL))
-            content = response.Content.ReadAsString
+            content = Await response.Content.ReadAsStringAsync()
             lblElapsedAsync.Text = "HTML received: " & Now.TimeOfDay.ToString
         Catch ex As Exception
             Dim msg As String = "Exception: {0}" & vbCrLf & vbCrLf & "{1}"
@@ -142,7 +142,7 @@ Public Class btnLoadPagesSynchronous
     Private Async Sub btnButtonAsync_Click(sender As Object, e As EventArgs) Handles btnButtonAsync.Click
         wb2.DocumentText = ""
         Dim response As HttpResponseMessage = Await (New HttpClient).GetAsync(New Uri(bingURL))
-        Dim content As String = response.Content.ReadAsString()
+        Dim content As String = Await response.Content.ReadAsStringAsync()
         wb2.Document.Write(content)
     End Sub
 
