@@ -81,6 +81,6 @@ Public Class FormTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        form.Close()
+        form?.Close()
     End Sub
 End Class
