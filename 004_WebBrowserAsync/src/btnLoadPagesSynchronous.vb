@@ -16,10 +16,15 @@ Public Class btnLoadPagesSynchronous
         ' before that call.
         AddHandler btnLambdaAsync.Click,
             Async Sub(sender As Object, e As EventArgs)
-                wb2.DocumentText = ""
-                Dim response As HttpResponseMessage = Await (New HttpClient).GetAsync(New Uri(bingURL))
-                Dim content As String = Await response.Content.ReadAsStringAsync()
-                wb2.Document.Write(content)
+                Try
+                    wb2.DocumentText = ""
+                    Dim response As HttpResponseMessage = Await (New HttpClient).GetAsync(New Uri(bingURL))
+                    Dim content As String = Await response.Content.ReadAsStringAsync()
+                    wb2.Document.Write(content)
+                Catch ex As Exception
+                    Dim msg As String = "Exception: {0}" & vbCrLf & vbCrLf & "{1}"
+                    MessageBox.Show(String.Format(msg, ex.Message, If(ex.InnerException Is Nothing, String.Empty, ex.InnerException.Message)))
+                End Try
             End Sub
     End Sub
 
@@ -140,10 +145,15 @@ Public Class btnLoadPagesSynchronous
     End Function
 
     Private Async Sub btnButtonAsync_Click(sender As Object, e As EventArgs) Handles btnButtonAsync.Click
-        wb2.DocumentText = ""
-        Dim response As HttpResponseMessage = Await (New HttpClient).GetAsync(New Uri(bingURL))
-        Dim content As String = Await response.Content.ReadAsStringAsync()
-        wb2.Document.Write(content)
+        Try
+            wb2.DocumentText = ""
+            Dim response As HttpResponseMessage = Await (New HttpClient).GetAsync(New Uri(bingURL))
+            Dim content As String = Await response.Content.ReadAsStringAsync()
+            wb2.Document.Write(content)
+        Catch ex As Exception
+            Dim msg As String = "Exception: {0}" & vbCrLf & vbCrLf & "{1}"
+            MessageBox.Show(String.Format(msg, ex.Message, If(ex.InnerException Is Nothing, String.Empty, ex.InnerException.Message)))
+        End Try
     End Sub
 
 End Class

@@ -80,6 +80,33 @@ Public Class FormTests
         Assert.True(WaitFor(Function() Holds("wb2", "www.bing.com")))
     End Sub
 
+    <Theory>
+    <InlineData("btnLambdaAsync")>
+    <InlineData("btnButtonAsync")>
+    Public Sub AsyncButtonShowsTheErrorWhenTheRequestFails(button As String)
+        Dim proxy As String = Environment.GetEnvironmentVariable("http_proxy")
+        Dim boxes As Integer = 0
+        ' The message box is modal; this timer, run by its loop, notes and closes it.
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                    If box IsNot form Then boxes += 1 : box.Close()
+                Next
+            End Sub
+        Try
+            ' Each new HttpClient reads http_proxy; nothing listens on port 1, so the request fails.
+            Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:1")
+            Open()
+            timer.Start()
+            Click(button)
+            Assert.True(WaitFor(Function() boxes > 0))
+        Finally
+            timer.Dispose()
+            Environment.SetEnvironmentVariable("http_proxy", proxy)
+        End Try
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         form?.Close()
     End Sub
