@@ -18,9 +18,10 @@ Public Class btnLoadPagesSynchronous
             Async Sub(sender As Object, e As EventArgs)
                 Try
                     wb2.DocumentText = ""
-                    Dim response As HttpResponseMessage = Await (New HttpClient).GetAsync(New Uri(bingURL))
-                    Dim content As String = Await response.Content.ReadAsStringAsync()
-                    wb2.Document.Write(content)
+                    Using client As New HttpClient, response As HttpResponseMessage = Await client.GetAsync(New Uri(bingURL))
+                        Dim content As String = Await response.Content.ReadAsStringAsync()
+                        wb2.Document.Write(content)
+                    End Using
                 Catch ex As Exception
                     Dim msg As String = "Exception: {0}" & vbCrLf & vbCrLf & "{1}"
                     MessageBox.Show(String.Format(msg, ex.Message, If(ex.InnerException Is Nothing, String.Empty, ex.InnerException.Message)))
@@ -62,8 +63,9 @@ Public Class btnLoadPagesSynchronous
             Dim content As String
             ' This call blocks the UI thread until the response arrives, so the window does not
             ' repaint or respond meanwhile.
-            Dim response As HttpResponseMessage = (New HttpClient).GetAsync(New Uri(webPageURL)).Result
-            content = response.Content.ReadAsStringAsync().Result
+            Using client As New HttpClient, response As HttpResponseMessage = client.GetAsync(New Uri(webPageURL)).Result
+                content = response.Content.ReadAsStringAsync().Result
+            End Using
             wc.Document.Write(content)
         Catch ex As Exception
             Dim msg As String = "Exception: {0}" & vbCrLf & vbCrLf & "{1}"
@@ -116,9 +118,10 @@ Public Class btnLoadPagesSynchronous
         Try
             wc.DocumentText = ""
             ' After the Await, the method resumes on the UI thread, so wc can be used directly.
-            Dim response As HttpResponseMessage = Await (New HttpClient).GetAsync(New Uri(webPageURL))
-            Dim content As String = Await response.Content.ReadAsStringAsync()
-            wc.Document.Write(content)
+            Using client As New HttpClient, response As HttpResponseMessage = Await client.GetAsync(New Uri(webPageURL))
+                Dim content As String = Await response.Content.ReadAsStringAsync()
+                wc.Document.Write(content)
+            End Using
         Catch ex As Exception
             Dim msg As String = "Exception: {0}" & vbCrLf & vbCrLf & "{1}"
             MessageBox.Show(String.Format(msg, ex.Message, If(ex.InnerException Is Nothing, String.Empty, ex.InnerException.Message)))
@@ -132,8 +135,9 @@ Public Class btnLoadPagesSynchronous
         ' the RETURN value will become the RESULT of the task
         Dim content As String = String.Empty
         Try
-            Dim response As HttpResponseMessage = Await (New HttpClient).GetAsync(New Uri(webPageURL))
-            content = Await response.Content.ReadAsStringAsync()
+            Using client As New HttpClient, response As HttpResponseMessage = Await client.GetAsync(New Uri(webPageURL))
+                content = Await response.Content.ReadAsStringAsync()
+            End Using
             lblElapsedAsync.Text = "HTML received: " & Now.TimeOfDay.ToString
         Catch ex As Exception
             Dim msg As String = "Exception: {0}" & vbCrLf & vbCrLf & "{1}"
@@ -147,9 +151,10 @@ Public Class btnLoadPagesSynchronous
     Private Async Sub btnButtonAsync_Click(sender As Object, e As EventArgs) Handles btnButtonAsync.Click
         Try
             wb2.DocumentText = ""
-            Dim response As HttpResponseMessage = Await (New HttpClient).GetAsync(New Uri(bingURL))
-            Dim content As String = Await response.Content.ReadAsStringAsync()
-            wb2.Document.Write(content)
+            Using client As New HttpClient, response As HttpResponseMessage = Await client.GetAsync(New Uri(bingURL))
+                Dim content As String = Await response.Content.ReadAsStringAsync()
+                wb2.Document.Write(content)
+            End Using
         Catch ex As Exception
             Dim msg As String = "Exception: {0}" & vbCrLf & vbCrLf & "{1}"
             MessageBox.Show(String.Format(msg, ex.Message, If(ex.InnerException Is Nothing, String.Empty, ex.InnerException.Message)))
