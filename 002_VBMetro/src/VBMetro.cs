@@ -2,7 +2,6 @@ namespace VBMetro;
 
 public sealed class VBMetro
 {
-    [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]
     public VBMetro()
     {
     }
