@@ -11,18 +11,18 @@ namespace VBFramework
 
         public string GetMessage(int MessageNumber)
         {
-            string GetMessageRet = default;
+            string message = default;
             switch (MessageNumber)
             {
                 case 1:
                     {
-                        GetMessageRet = "This is Message 1";
+                        message = "This is Message 1";
                         break;
                     }
 
                 case 2:
                     {
-                        GetMessageRet = "This is Message 2";
+                        message = "This is Message 2";
                         break;
                     }
 
@@ -30,12 +30,12 @@ namespace VBFramework
                 // method never returns null.
                 default:
                     {
-                        GetMessageRet = "Please select message 1 or 2";
+                        message = "Please select message 1 or 2";
                         break;
                     }
             }
 
-            return GetMessageRet;
+            return message;
         }
     }
 }
