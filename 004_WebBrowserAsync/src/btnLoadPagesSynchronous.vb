@@ -73,7 +73,7 @@ Public Class btnLoadPagesSynchronous
         End Try
     End Sub
 
-    Private Sub btnLoadPageAsync_Click(sender As Object, e As EventArgs) Handles btnLoadPagesAsync.Click
+    Private Sub btnLoadPagesAsync_Click(sender As Object, e As EventArgs) Handles btnLoadPagesAsync.Click
         DoLoadPagesAsync()
     End Sub
 
